@@ -9,7 +9,6 @@ Imports System.Data.OleDb
 
 Imports System.IO  ' Opciones de I/O
 
-Imports System.IO.File
 Imports System.Data.SQLite
 
 
@@ -239,7 +238,7 @@ Partial Public Class Inicio
 
             Dim proc As Process = New System.Diagnostics.Process
 
-            processOutput = New Text.StringBuilder
+            processOutput = New System.Text.StringBuilder
 
             ' CMD opciones. /A:  = /C Ejecuta y cierra; o /K ejecuta y deja abierto el CMD.-
             Dim Pstartinfo As ProcessStartInfo
@@ -412,7 +411,7 @@ Partial Public Class Inicio
         'Mostar mis IP's.
 
         Dim Namecomputer = Dns.GetHostName
-        Dim IP = CType(Dns.GetHostByName(Namecomputer).AddressList.GetValue(0), Net.IPAddress).ToString
+        Dim IP = CType(Dns.GetHostByName(Namecomputer).AddressList.GetValue(0), System.Net.IPAddress).ToString
 
 
         Try
@@ -486,7 +485,7 @@ Partial Public Class Inicio
 
             Dim proc As Process = New System.Diagnostics.Process
 
-            processOutput = New Text.StringBuilder
+            processOutput = New System.Text.StringBuilder
 
             ' CMD opciones. /A:  = /C Ejecuta y cierra; o /K ejecuta y deja abierto el CMD.-
             Dim Pstartinfo As ProcessStartInfo
@@ -605,8 +604,8 @@ Partial Public Class Inicio
     Private Function Valid_Ping(ByVal SystemName As String)
         Try
 
-            Dim pingSender As Net.NetworkInformation.Ping = New Net.NetworkInformation.Ping
-            Dim options As Net.NetworkInformation.PingOptions = New Net.NetworkInformation.PingOptions
+            Dim pingSender As System.Net.NetworkInformation.Ping = New System.Net.NetworkInformation.Ping
+            Dim options As System.Net.NetworkInformation.PingOptions = New System.Net.NetworkInformation.PingOptions
 
             options.DontFragment = True
 
@@ -615,10 +614,10 @@ Partial Public Class Inicio
             Dim buffer As Byte() = System.Text.Encoding.ASCII.GetBytes(data)
             ' Milliseconds. A reply slower than 120 ms is reported as no communication.
             Dim timeout As Integer = 120
-            Dim reply As Net.NetworkInformation.PingReply = pingSender.Send(SystemName, timeout, buffer)
+            Dim reply As System.Net.NetworkInformation.PingReply = pingSender.Send(SystemName, timeout, buffer)
 
             Dim msgout As String
-            If reply.Status = Net.NetworkInformation.IPStatus.Success Then
+            If reply.Status = System.Net.NetworkInformation.IPStatus.Success Then
                 ' el sistema responde, está conectado a la red
                 msgout = vbNewLine & "> Se ha establecido comunicación. La máquina destino responde. TTL establecido 128." & vbNewLine & " Se ha comprobado ahora: " & DateTime.Now
                 Lestado.Text = "Se ha comunicado con la máquina correctamente con el sistema " & SystemName
@@ -673,7 +672,7 @@ Partial Public Class Inicio
 
                 Dim proc As Process = New System.Diagnostics.Process
 
-                processOutput = New Text.StringBuilder
+                processOutput = New System.Text.StringBuilder
 
                 ' CMD opciones. /A:  = /C Ejecuta y cierra; o /K ejecuta y deja abierto el CMD.-
                 Dim Pstartinfo As ProcessStartInfo
