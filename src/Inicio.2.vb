@@ -4,9 +4,8 @@ Partial Public Class Inicio
     Inherits System.Windows.Forms.RibbonForm
 #Region "Vars"
     ''' <summary>
-    ''' This Thread object is built once, with the form, and is not started here. A .NET thread can
-    ''' be started only once; a second Start throws ThreadStateException, so running procesohilo
-    ''' again needs a new Thread.
+    ''' This Thread object is built with the form and is not started here. A .NET thread can be
+    ''' started only once, so RibbonButton4_Click makes a new one for each run of procesohilo.
     ''' </summary>
     Dim mihilo As New Threading.Thread(AddressOf procesohilo)
     Dim rowsArr As New ArrayList

@@ -582,7 +582,7 @@ Partial Public Class Inicio
 
         Try
             ' This check keeps an empty host from reaching Ping.Send.
-            If Tping.Text = "" Then
+            If Tping.TextBoxText = "" Then
                 Lestado.Text = "No ha indicado una dirección IP. Ejemplo: 192.168.1.1"
                 Exit Sub
             End If

@@ -277,9 +277,9 @@ Partial Public Class Inicio
                 mihilo.Join()
                 Return
             End If
-            ' Start succeeds only on a thread that has never been started. Any
-            ' ThreadStateException ends up in the empty catch.
+            ' A thread starts only once, so each run gets a new one.
             If mihilo.IsAlive = False Then
+                mihilo = New Threading.Thread(AddressOf procesohilo)
                 ' SetApartmentState has to be called before Start.
                 mihilo.SetApartmentState(ApartmentState.MTA)
                 mihilo.Start()
@@ -413,7 +413,6 @@ Partial Public Class Inicio
             panelMain.Visible = True
             DataGridView2.Visible = True
             Panelgrid2.Visible = True
-            Lestado.Text = "Se ha vuelto a mostrar los resultados de la tabla ARP"
         Catch ex As Exception
 
         End Try

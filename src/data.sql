@@ -1,8 +1,9 @@
 -- data.db, the program's SQLite database: the worldwide OUI table MACs and the saved ARP queries
--- historicoARP. The build runs this with the sqlite3 tool when data.db is missing beside the exe;
+-- historicoARP. Column names are spelt as the program reads them: Mono's grid finds columns by
+-- their exact name. The build runs this with the sqlite3 tool when data.db is missing beside the exe;
 -- MACs is loaded from the IEEE MA-L list of Debian's ieee-data (oui.txt).
-CREATE TABLE MACs (oui TEXT, isPrivate INTEGER, companyName TEXT, companyAddress TEXT, countryCode TEXT,
-    assignmentBlockSize TEXT, dateCreated TEXT, dateUpdated TEXT);
+CREATE TABLE MACs (oui TEXT, isPrivate INTEGER, Companyname TEXT, companyaddress TEXT, countrycode TEXT,
+    assignmentBlocksize TEXT, datecreated TEXT, dateupdated TEXT);
 CREATE TABLE historicoARP (Interfaz TEXT, adap TEXT, direccion TEXT, mac TEXT, tipo TEXT, fabricante TEXT,
     pais TEXT, fecha TEXT);
 
@@ -20,7 +21,7 @@ CREATE INDEX l_r ON l (r, n);
 CREATE TEMP VIEW address AS SELECT r, n, t FROM l
     WHERE t <> '' AND n > (SELECT h.n + 1 FROM l h WHERE h.r = l.r AND h.t LIKE '%(hex)%');
 
-INSERT INTO MACs (oui, isPrivate, companyName, companyAddress, countryCode, assignmentBlockSize)
+INSERT INTO MACs (oui, isPrivate, Companyname, companyaddress, countrycode, assignmentBlocksize)
 SELECT replace(substr(h.t, 1, 8), '-', ':'), company = 'Private', company,
     (SELECT group_concat(a.t, ' ') FROM address a WHERE a.r = h.r),
     (SELECT a.t FROM address a WHERE a.r = h.r ORDER BY a.n DESC LIMIT 1), 'MA-L'
