@@ -112,7 +112,9 @@ Public Class NetworkTests
             Dim port = CType(listener.LocalEndpoint, IPEndPoint).Port
             Using client As New TcpClient("127.0.0.1", port), server = listener.AcceptTcpClient()
                 C(f, "RibbonButton1").PerformClick()
-                Assert.Matches(" > Local:127\.0\.0\.1:\d+ a -> \| Remoto: 127\.0\.0\.1:" & port & " \|Estado: Established", Text(f))
+                Dim local = client.Client.LocalEndPoint.ToString()
+                Assert.Contains(" > Local:" & local & " a -> | Remoto: 127.0.0.1:" & port & " |Estado: Established", Text(f))
+                Assert.Contains(" > Local:127.0.0.1:" & port & " a -> | Remoto: " & local & " |Estado: Established", Text(f))
             End Using
         End Using
         listener.Stop()
