@@ -10,10 +10,10 @@ Namespace NET.MegaGrid
     Public Class GridControl
         Inherits UserControl
         Private ReadOnly grid As New DataGridView With {.Dock = DockStyle.Fill, .AllowUserToAddRows = False,
-            .AllowUserToDeleteRows = False, .RowHeadersVisible = False, .ColumnHeadersVisible = False, .ReadOnly = True,
-            .AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.AllCells}
+            .AllowUserToDeleteRows = False, .RowHeadersVisible = False, .ColumnHeadersVisible = False, .ReadOnly = True}
         Private _rowsCount As Integer
         Private laidOut As Boolean
+        Private resizing As Boolean
         Public Event MGClickCheckBox(sender As Object, e As CheckBoxEventArgs)
 
         Public Sub New()
@@ -66,7 +66,10 @@ Namespace NET.MegaGrid
             grid.Rows(row).Cells(0).Value = isChecked
         End Sub
 
-        ''' <summary>Shows text in a cell; col counts the text columns from 0. The formatting arguments are not used.</summary>
+        ''' <summary>
+        ''' Shows text in a cell; col counts the text columns from 0. The formatting arguments are not used. The
+        ''' columns are fitted to their text once the caller has configured its cells.
+        ''' </summary>
         Public Sub ConfigureCellText(parentRow As Integer, childGrid As Integer, row As Integer, col As Integer, text As String,
                                      bold As Boolean, fontName As String, italic As Boolean, foreColor As String,
                                      underline As Boolean, backColor As String, wrap As Boolean,
@@ -75,6 +78,13 @@ Namespace NET.MegaGrid
                 grid.Columns.Add(New DataGridViewTextBoxColumn)
             End While
             grid.Rows(row).Cells(col + 1).Value = text
+            If Not resizing AndAlso IsHandleCreated Then
+                resizing = True
+                BeginInvoke(Sub()
+                                resizing = False
+                                grid.AutoResizeColumns()
+                            End Sub)
+            End If
         End Sub
 
         ''' <summary>-2 while no grid is laid out, else the index of the grid shown (0).</summary>
