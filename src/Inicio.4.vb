@@ -237,6 +237,7 @@ Partial Public Class Inicio
                 DataAdapter1.Fill(DataTable1)
                 DataGridView1.DataSource = DataTable1
                 Dim myreader As SQLiteDataReader = cmd.ExecuteReader()
+                myreader.Close()
 
             Catch ex As Exception
 

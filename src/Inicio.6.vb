@@ -353,6 +353,7 @@ Partial Public Class Inicio
             da.Fill(dt)
             DataGridView1.DataSource = dt
             dr = cmd.ExecuteReader
+            dr.Close()
             DataGridView1.Visible = True
 
             Using cmd2 As SQLiteCommand = sqlite_conn.CreateCommand()

@@ -424,6 +424,7 @@ Partial Public Class Inicio
             myAdapter16.Fill(myData)
             DataGridView1.DataSource = myData
             myDataReader16 = myCommand17.ExecuteReader()
+            myDataReader16.Close()
             DataGridView1.Visible = True
             ' The count runs with the same pattern, so it matches the rows loaded into myData.
             Using countCmd = sqlite_conn.CreateCommand
@@ -498,6 +499,7 @@ Partial Public Class Inicio
             myAdapter16.Fill(myData)
             DataGridView1.DataSource = myData
             myDataReader16 = myCommand17.ExecuteReader()
+            myDataReader16.Close()
             DataGridView1.Visible = True
             Using countCmd = sqlite_conn.CreateCommand
                 countCmd.CommandText = "SELECT COUNT(*) FROM MACs WHERE countrycode LIKE @filtro;"

@@ -42,6 +42,8 @@ Public Class ArpTests
                                 Return CLng(New SQLiteCommand("SELECT COUNT(*) FROM historicoARP", db).ExecuteScalar())
                             End Using
                         End Function
+            ClickTab(f, "RibbonTab1")
+            ClickTab(f, "RibbonTab2")
             Dim before = count()
             C(f, "CGuardarEnBase").Checked = True
             Assert.Empty(Answering(Sub() C(f, "ribbonOrbMenuItem1").PerformClick()))
