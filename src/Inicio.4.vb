@@ -540,10 +540,9 @@ Partial Public Class Inicio
 
                             Dim splitstrings = x.Split("|")
                             Dim DirIP As String = splitstrings(1).ToString.Trim
-                            ' Takes seven characters starting at index 1, skipping the first, then
-                            ' upper-cases them. For example, "aa:bb:cc:dd:ee:ff" becomes
-                            ' "A:BB:CC:".
-                            Dim oui As String = DirIP.Substring(1, 7).ToUpper
+                            ' The OUI is the first eight characters, upper-cased. For example,
+                            ' "aa:bb:cc:dd:ee:ff" becomes "AA:BB:CC".
+                            Dim oui As String = DirIP.Substring(0, 8).ToUpper
                             Dim DataAdapter6 As New SQLiteDataAdapter
                             Dim DataTable6 As New DataTable
                             Dim Consulta6 As String

@@ -138,16 +138,16 @@ Partial Public Class Inicio
                     If num = 4 Then r4.Text = s2(3)
                     If num = 5 Then r5.Text = s2(3)
 
-                    ' Six values go into seven columns, so PAIS/COUNTRY is left DBNull. A line
-                    ' with fewer than six fields throws here and ends in the Catch before the grid
-                    ' is bound.
-                    dtTable.Rows.Add(s2(0), s2(1), s2(2), s2(3), s2(4), s2(5))
+                    ' Each field goes to its column. An interface line has six fields, so its
+                    ' PAIS/COUNTRY is left DBNull.
+                    dtTable.Rows.Add(s2)
                     num = num + 1
                 End While
             End Using
 
             DataGridView2.DataSource = dtTable
 
+            BindingSource1.RemoveFilter()
             BindingSource1.DataSource = dtTable
 
 

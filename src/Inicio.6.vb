@@ -414,6 +414,7 @@ Partial Public Class Inicio
             panelMain.Visible = True
             DataGridView2.Visible = True
             Panelgrid2.Visible = True
+            Lestado.Text = "Se ha vuelto a mostrar los resultados de la tabla ARP"
         Catch ex As Exception
 
         End Try

@@ -150,7 +150,7 @@ Partial Public Class Inicio
 
         ' Matching is by substring on the trimmed text. A result of 0 can mean no matches, no data
         ' or an error.
-        Dim encontrados As Integer = Filtrar_DataGridView(CAMPO, Tarp.TextBoxText.Trim, BindingSource1, DataGridView2, e_FILTER_OPTION.CADENA_QUE_CONTENGA)
+        Dim encontrados As Integer = Filtrar_DataGridView(CAMPO, If(CAMPO = "MAC", Tarp, Tinterfaz).TextBoxText.Trim, BindingSource1, DataGridView2, e_FILTER_OPTION.CADENA_QUE_CONTENGA)
         'Encontrados 	tendria el numero de lineas
 
         If ingles = False Then
@@ -347,6 +347,8 @@ Partial Public Class Inicio
             Next
             If fabric = "" Then fabric = "No Data"
 
+            ' The filter of a search is removed so DataGridView2 holds the rows of Megagrid again.
+            BindingSource1.RemoveFilter()
             founded = 0
             ' founded counts rows until it reaches that index. If the grid has fewer rows,
             ' interfaz and direccion stay Nothing.
@@ -354,13 +356,13 @@ Partial Public Class Inicio
                 ' fabric holds a row index as text. If no checked row set it, it is "No Data",
                 ' CDbl throws here, and the empty Catch ends the handler with nothing resolved.
                 If (CDbl(fabric) = founded) Then
-                    interfaz = DataGridViewRow1.Cells("interfaz").Value
+                    interfaz = DataGridViewRow1.Cells(0).Value
                     ' In VB a Nothing string equals "", so a missing value also gets the
                     ' placeholder.
                     If interfaz = "" Then
                         interfaz = "Sin resolver"
                     End If
-                    direccion = DataGridViewRow1.Cells("direccion").Value
+                    direccion = DataGridViewRow1.Cells(2).Value
                     If direccion = "" Then
                         direccion = "sin resolver"
                     End If
@@ -555,14 +557,15 @@ Partial Public Class Inicio
                 Panelgrid2.Visible = False
                 Return
             End If
-            ' INTERFAZ must be a column of the table behind BindingSource1.
-            Aplicar_Filtro("INTERFAZ")
+            ' The first column of the table behind BindingSource1 is named in its language.
+            Aplicar_Filtro(If(ingles, "INTERFACE", "INTERFAZ"))
             TusMac.Visible = False
             Megagrid.Visible = False
 
             panelMain.Visible = True
             DataGridView2.Visible = True
             Panelgrid2.Visible = True
+            Lestado.Text = "Se ha vuelto a mostrar los resultados de la tabla ARP"
 
         Catch ex As Exception
 

@@ -26,30 +26,36 @@ Public Class ArpTests
             Assert.Equal("198.51.100.2|" & index & "|---|---|---|---", iface)
             Assert.Contains("198.51.100.2|" & index & "|198.51.100.1|00:00:0c:12:34:56|dinámico|Cisco Systems, Inc|US", lines)
             Assert.Contains("198.51.100.2|" & index & "|198.51.100.9|02:00:00:00:00:09|estático|No encontrado|Sin identificar", lines)
+            Assert.Contains("198.51.100.2|" & index & "|198.51.100.20|00:00:20:aa:bb:cc|estático|DATAINDUSTRIER DIAB AB|SE", lines)
             Assert.Equal(lines.ToList(), MegaRows(f))
-            Assert.Contains("198.51.100.2|" & index & "|198.51.100.1|00:00:0c:12:34:56|dinámico|Cisco Systems, Inc|", Rows(C(f, "DataGridView2")))
+            Assert.Equal(lines.Select(Function(l) If(l.EndsWith("|---"), l & "|", l)).ToList(), Rows(C(f, "DataGridView2")))
             Assert.Equal("---", C(f, "R1").Text)
             Assert.Equal(lines(1).Split("|"c)(3), C(f, "R2").Text)
         End Using
     End Sub
 
-    <Fact>
-    Public Sub SavedQueryStoresOneHistoryRowPerArpRow()
+    <PeerFact>
+    Public Sub SavedQueryAfterAFilterStoresEveryArpRow()
         Using f = Start()
-            Dim count = Function() As Long
+            Dim count = Function(where As String) As Long
                             Using db As New SQLiteConnection("Data Source=" & IO.Path.Combine(Application.StartupPath, "data.db"))
                                 db.Open()
-                                Return CLng(New SQLiteCommand("SELECT COUNT(*) FROM historicoARP", db).ExecuteScalar())
+                                Return CLng(New SQLiteCommand("SELECT COUNT(*) FROM historicoARP WHERE " & where, db).ExecuteScalar())
                             End Using
                         End Function
+            C(f, "Tarp").TextBoxText = "00:00:0c"
+            C(f, "RibbonButton14").PerformClick()
             ClickTab(f, "RibbonTab1")
             ClickTab(f, "RibbonTab2")
-            Dim before = count()
+            Dim before = count("1")
+            Dim diab = "mac = '00:00:20:aa:bb:cc' AND fabricante = 'DATAINDUSTRIER DIAB AB' AND pais = 'SE'"
+            Dim beforeDiab = count(diab)
             C(f, "CGuardarEnBase").Checked = True
             Assert.Empty(Answering(Sub() C(f, "ribbonOrbMenuItem1").PerformClick()))
-            Dim rows As Integer = C(f, "DataGridView2").Rows.Count
-            Assert.True(rows > 0)
-            Assert.Equal(before + rows, count())
+            Dim rows = IO.File.ReadAllLines(TempFile("FicheroCargar.txt")).Length
+            Assert.Equal(rows, C(f, "DataGridView2").Rows.Count)
+            Assert.Equal(before + rows, count("1"))
+            Assert.Equal(beforeDiab + 1, count(diab))
             Assert.StartsWith("Se ha procedido a guardar " & rows & " registros", C(f, "Lestado").Text)
         End Using
     End Sub
@@ -61,19 +67,25 @@ Public Class ArpTests
             C(f, "RibbonButton14").PerformClick()
             Assert.Equal("Panelgrid2", Shown(f))
             Assert.Equal(1, C(f, "DataGridView2").Rows.Count)
-            Assert.Equal("1 Registros encontrados", C(f, "Lestado").Text)
+            Assert.Equal("Se ha vuelto a mostrar los resultados de la tabla ARP", C(f, "Lestado").Text)
         End Using
     End Sub
 
     <PeerFact>
-    Public Sub FilterByInterfaceShowsItsRows()
+    Public Sub FilterByInterfaceShowsItsRowsInBothLanguages()
         Using f = Start()
             Dim expected = IO.File.ReadAllLines(TempFile("FicheroCargar.txt")).Count(Function(l) l.StartsWith("198.51.100.2|"))
-            C(f, "Tinterfaz").TextBoxText = "198.51.100.2"
-            C(f, "RibbonButton13").PerformClick()
-            Assert.Equal("Panelgrid2", Shown(f))
+            For Each search In {("", "10.9.9.9", 0), ("00:00:0c", "198.51.100.2", expected)}
+                C(f, "Tarp").TextBoxText = search.Item1
+                C(f, "Tinterfaz").TextBoxText = search.Item2
+                C(f, "RibbonButton13").PerformClick()
+                Assert.Equal("Panelgrid2", Shown(f))
+                Assert.Equal(search.Item3, C(f, "DataGridView2").Rows.Count)
+            Next
+            Assert.Equal("Se ha vuelto a mostrar los resultados de la tabla ARP", C(f, "Lestado").Text)
+            Assert.Empty(Answering(Sub() ClickOn(C(f, "PictureBox4"))))
+            Assert.Empty(Answering(Sub() C(f, "RibbonButton13").PerformClick()))
             Assert.Equal(expected, C(f, "DataGridView2").Rows.Count)
-            Assert.Equal(expected & " Registros encontrados", C(f, "Lestado").Text)
         End Using
     End Sub
 
@@ -117,14 +129,19 @@ Public Class ArpTests
     End Sub
 
     <PeerFact>
-    Public Sub TickingARowResolvesItsNamesAndUnticksIt()
+    Public Sub TickingARowResolvesItsNamesAfterAFilterAndInEnglish()
         Using f = Start()
-            Dim grid As DataGridView = CType(C(f, "Megagrid"), Control).Controls(0)
+            C(f, "Tarp").TextBoxText = "00:00:0c"
+            C(f, "RibbonButton14").PerformClick()
+            ClickOn(C(f, "Button2"))
+            Dim grid = Function() CType(CType(C(f, "Megagrid"), Control).Controls(0), DataGridView)
             Dim row = MegaRows(f).FindIndex(Function(r) r.Contains("|198.51.100.1|"))
-            Dim click = Sub() GetType(DataGridView).GetMethod("OnCellClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(grid, {New DataGridViewCellEventArgs(0, row)})
+            Dim click = Sub() GetType(DataGridView).GetMethod("OnCellClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(grid(), {New DataGridViewCellEventArgs(0, row)})
             Assert.Equal({"El nombre de la interfaz es: host.arpw y el de la dirección es: peer.arpw"}, Answering(click))
-            Assert.False(CBool(grid.Rows(row).Cells(0).Value))
+            Assert.False(CBool(grid().Rows(row).Cells(0).Value))
             Assert.Equal("Se han resuelto las direcciones de la interfaz host.arpw y de la dirección peer.arpw", C(f, "Lestado").Text)
+            Assert.Empty(Answering(Sub() ClickOn(C(f, "PictureBox4"))))
+            Assert.Equal({"The name of the interface is: host.arpw and the address is: peer.arpw"}, Answering(click))
         End Using
     End Sub
 
