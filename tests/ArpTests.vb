@@ -137,11 +137,11 @@ Public Class ArpTests
             Dim grid = Function() CType(CType(C(f, "Megagrid"), Control).Controls(0), DataGridView)
             Dim row = MegaRows(f).FindIndex(Function(r) r.Contains("|198.51.100.1|"))
             Dim click = Sub() GetType(DataGridView).GetMethod("OnCellClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(grid(), {New DataGridViewCellEventArgs(0, row)})
-            Assert.Equal({"El nombre de la interfaz es: host.arpw y el de la dirección es: peer.arpw"}, Answering(click))
+            Assert.Equal({"El nombre de la interfaz es: host.inicio y el de la dirección es: peer.inicio"}, Answering(click))
             Assert.False(CBool(grid().Rows(row).Cells(0).Value))
-            Assert.Equal("Se han resuelto las direcciones de la interfaz host.arpw y de la dirección peer.arpw", C(f, "Lestado").Text)
+            Assert.Equal("Se han resuelto las direcciones de la interfaz host.inicio y de la dirección peer.inicio", C(f, "Lestado").Text)
             Assert.Empty(Answering(Sub() ClickOn(C(f, "PictureBox4"))))
-            Assert.Equal({"The name of the interface is: host.arpw and the address is: peer.arpw"}, Answering(click))
+            Assert.Equal({"The name of the interface is: host.inicio and the address is: peer.inicio"}, Answering(click))
         End Using
     End Sub
 
@@ -162,11 +162,11 @@ Public Class ArpTests
         Using f = Start()
             Assert.Single(Answering(Sub() C(f, "RibbonButton3").PerformClick(), DialogResult.No))
             Assert.Equal("Se ha cancelado la acción de borrado ARP.", C(f, "Lestado").Text)
-            Assert.Contains("198.51.100.1 dev arpw0 lladdr", Run("ip", "-4 neigh show"))
+            Assert.Contains("198.51.100.1 dev inicio0 lladdr", Run("ip", "-4 neigh show"))
             Dim boxes = Answering(Sub() C(f, "RibbonButton3").PerformClick(), DialogResult.Yes)
             Assert.Equal("Se ha borrado la cache local ARP (Address Resolution Protocol) correctamente.", boxes(1))
-            Assert.DoesNotContain("198.51.100.1 dev arpw0 lladdr", Run("ip", "-4 neigh show"))
-            Assert.Contains("198.51.100.9 dev arpw0 lladdr", Run("ip", "-4 neigh show"))
+            Assert.DoesNotContain("198.51.100.1 dev inicio0 lladdr", Run("ip", "-4 neigh show"))
+            Assert.Contains("198.51.100.9 dev inicio0 lladdr", Run("ip", "-4 neigh show"))
         End Using
     End Sub
 End Class

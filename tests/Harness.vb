@@ -2,7 +2,7 @@ Imports System.Reflection
 
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 
-''' <summary>A test that needs .ci/run's network: the neighbour ARPW_PEER (MAC 00:00:0c:12:34:56) and a static entry.</summary>
+''' <summary>A test that needs .ci/run's network: the neighbour INICIO_PEER (MAC 00:00:0c:12:34:56) and a static entry.</summary>
 Public Class PeerFactAttribute
     Inherits FactAttribute
 
@@ -13,7 +13,7 @@ End Class
 
 ''' <summary>Starts the form as the program does and uses it as a user does, answering its message boxes.</summary>
 Public Module Harness
-    Public ReadOnly Peer As String = Environment.GetEnvironmentVariable("ARPW_PEER")
+    Public ReadOnly Peer As String = Environment.GetEnvironmentVariable("INICIO_PEER")
     Private Const Flags As BindingFlags = BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public
 
     ''' <summary>A new window, shown: its Load runs the first ARP query. Message boxes shown meanwhile go to boxes.</summary>

@@ -20,7 +20,7 @@ Public Class NetworkTests
     Public Sub SystemMacsListEachAdapter()
         Using f = OnNetworkTab()
             C(f, "RibbonButton6").PerformClick()
-            Assert.Contains("arpw0  |  arpw0  |  02-00-00-00-00-02  |   \Device\Tcpip_{arpw0}", Text(f))
+            Assert.Contains("inicio0  |  inicio0  |  02-00-00-00-00-02  |   \Device\Tcpip_{inicio0}", Text(f))
             Assert.StartsWith("Se han encontrado 1 adaptador/es", C(f, "Lestado").Text)
             Assert.Equal(Text(f), Clipboard.GetText())
         End Using
@@ -72,9 +72,9 @@ Public Class NetworkTests
     <PeerFact>
     Public Sub DnsLookupGivesNameAndAddresses()
         Using f = OnNetworkTab()
-            C(f, "Tdns").TextBoxText = "peer.arpw"
+            C(f, "Tdns").TextBoxText = "peer.inicio"
             C(f, "RibbonButton11").PerformClick()
-            Assert.Contains("Hostname o nombre del host: peer.arpw", Text(f))
+            Assert.Contains("Hostname o nombre del host: peer.inicio", Text(f))
             Assert.Contains("Dirección IP: " & Peer, Text(f))
         End Using
     End Sub
