@@ -273,7 +273,7 @@ Partial Public Class Inicio
         Me.RibbonButton25.Text = "Ayuda"
         Me.RibbonPanel21.Items.Add(Me.RibbonButton21)
         Me.RibbonPanel21.Items.Add(Me.RibbonButton24)
-        Me.RibbonPanel21.Text = "ARPW:N"
+        Me.RibbonPanel21.Text = "Programa"
         Me.RibbonButton21.Text = "Web del autor"
         Me.RibbonButton24.Text = "Opciones"
         Me.RibbonPanel23.Items.Add(Me.RibbonButton22)
@@ -374,7 +374,7 @@ Partial Public Class Inicio
         Me.Label4.AutoSize = True
         Me.Label4.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Bold)
         Me.Label4.Location = New System.Drawing.Point(20, 20)
-        Me.Label4.Text = "OPCIONES GENERALES DE ARPW:IN"
+        Me.Label4.Text = "OPCIONES GENERALES"
         Me.Label6.AutoSize = True
         Me.Label6.Location = New System.Drawing.Point(20, 65)
         Me.Label6.Text = "Guardar las consultas ARP en la base de datos:"
@@ -408,7 +408,7 @@ Partial Public Class Inicio
         Me.Label12.Text = "La base de datos tiene formato SQLite, puede consultarla con cualquier gestor." & vbCrLf &
             "Los datos se guardan en la tabla HistoricoARP." & vbCrLf &
             "El programa de instalación incluye un gestor gratuito de bases de datos SQLite, " &
-            "SQLite Studio. La base de datos es data.db y está en la carpeta de instalación de ARPW: " & vbCrLf &
+            "SQLite Studio. La base de datos es data.db y está en la carpeta de instalación del programa: " & vbCrLf &
             "* En algunos sistemas, guardar datos en la base requiere ejecutar el programa como administrador."
         Me.Button4.Location = New System.Drawing.Point(20, 310)
         Me.Button4.Size = New System.Drawing.Size(100, 26)
@@ -441,7 +441,7 @@ Partial Public Class Inicio
         Me.Controls.Add(Me.ribbon1)
         Me.Name = "Inicio"
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
-        Me.Text = "ARPW:N"
+        Me.Text = "Inicio"
         Me.panelMain.ResumeLayout(False)
         Me.PanelAcerca.ResumeLayout(False)
         Me.PanelAcerca.PerformLayout()

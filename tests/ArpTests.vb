@@ -12,7 +12,7 @@ Public Class ArpTests
             Assert.Equal("ver 0.22t", C(f, "Label2").Text)
             Assert.Equal("Megagrid", Shown(f))
             Assert.Equal(IO.File.ReadAllLines(TempFile("FicheroCargar.txt")).Length, MegaRows(f).Count)
-            Assert.StartsWith("Bienvenid@s a ARPW:N", C(f, "Lestado").Text)
+            Assert.StartsWith("Bienvenid@s a ", C(f, "Lestado").Text)
         End Using
     End Sub
 

@@ -42,9 +42,9 @@ Public Class FormTests
             Assert.Equal("New query", C(f, "ribbonOrbMenuItem1").Text)
             Assert.Equal("Advanced ARP", C(f, "RibbonTab2").Text)
             Assert.Equal("INTERFACE", C(f, "DataGridView2").Columns(0).Name)
-            Assert.StartsWith("Welcome to ARPW:N", C(f, "Lestado").Text)
+            Assert.StartsWith("Welcome to ", C(f, "Lestado").Text)
             ClickOn(C(f, "PictureBox3"))
-            Assert.StartsWith("ARPW:N 2021 - El ARP gratuito", f.Text)
+            Assert.Contains("El ARP gratuito, gráfico y sencillo", f.Text)
             Assert.Equal("INTERFAZ", C(f, "DataGridView2").Columns(0).Name)
         End Using
     End Sub

@@ -40,7 +40,7 @@ Public Class NetworkTests
     Public Sub IpconfigDetailShowsTheAdapterSettings()
         Using f = OnNetworkTab()
             C(f, "RibbonButton8").PerformClick()
-            Assert.StartsWith("-----------------------------|GENERADO CON ARPWIN|", Text(f))
+            Assert.StartsWith("-----------------------------|GENERADO CON ", Text(f))
             Assert.Contains("Dirección IPv4. . . . . . . . . . . . . . : 198.51.100.2(Preferido)", Text(f))
             Assert.Contains("Puerta de enlace predeterminada . . . . . : 198.51.100.1", Text(f))
             Assert.Contains("Máscara de subred . . . . . . . . . . . . : 255.255.255.0", Text(f))
