@@ -240,7 +240,8 @@ Partial Public Class Inicio
                 myreader.Close()
 
             Catch ex As Exception
-
+                If Not IsNothing(sqlite_conn) Then sqlite_conn.Close()
+                Return
             End Try
 
             DataGridView1.Visible = True
@@ -322,9 +323,12 @@ Partial Public Class Inicio
         Dim D As DataColumn
 
         For Each C In DataTable2.Rows
+            Dim filaDatos As New Row
+            filaDatos.CellsArr = New String(DataTable2.Columns.Count - 1) {}
             For Each D In DataTable2.Columns
-                lista.Add(C(D.ColumnName))
+                filaDatos.CellsArr(D.Ordinal) = Convert.ToString(C(D.ColumnName))
             Next
+            lista.Add(filaDatos)
         Next
 
         Dim CellStr As String()
@@ -334,6 +338,7 @@ Partial Public Class Inicio
             Dim fila = DirectCast(lista(m), Row)
             Megagrid.ConfigureRow(-1, m, 2000, False)
             CellStr = fila.CellsArr
+            i = 0
 
             For j As Integer = 0 To CellStr.Length - 1 - 1 Step 1
                 Dim str = CellStr(j)
@@ -429,9 +434,8 @@ Partial Public Class Inicio
 
             '''''  Leemos la salida de arp  -a y la introducimos en processOutput
             sProceso.BeginOutputReadLine()
-            ' Waits at most one second, then reads the file whether or not cmd has finished, so a
-            ' slow arp can leave fichero.txt partial or absent.
-            sProceso.WaitForExit(1000)
+            ' Waits until cmd has finished, so fichero.txt is read whole.
+            sProceso.WaitForExit()
 
             Dim ruta As String = Environment.GetEnvironmentVariable("TEMP") & "\fichero.txt"
 
@@ -590,6 +594,8 @@ Partial Public Class Inicio
                                 sqlite_conn.Close()
                             Catch ex As Exception
 
+                            Finally
+                                If Not IsNothing(sqlite_conn) Then sqlite_conn.Close()
                             End Try
 
 

@@ -457,7 +457,7 @@ Partial Public Class Inicio
         Dim ip = ""
         For Each item In items
             For Each ip In item.IPAddress
-                If (computerAddresses.IndexOf(ip) < 0) Then
+                If (("," & computerAddresses & ",").IndexOf("," & ip & ",") < 0) Then
                     If (computerAddresses <> "") Then
                         computerAddresses += ","
                     End If
@@ -568,9 +568,9 @@ Partial Public Class Inicio
 
                 TusMac.Text = RECOGER
 
+                objReader.Close()
                 'Sistema de copypaste.
                 Clipboard.SetText(TusMac.Text)
-                objReader.Close()
             End If
 
         Catch ex As Exception
@@ -705,11 +705,13 @@ Partial Public Class Inicio
                 proc.Start()
                 proc.BeginOutputReadLine()
 
-                ' The confirmation message appears once this wait ends, whether or not netsh has
-                ' finished.
+                ' The message appears once this wait ends. A failed netsh, such as one run without
+                ' administrator permissions, gives a non-zero exit code and is told as a failure.
                 proc.WaitForExit(3000)
 
-                If Not ingles Then
+                If proc.HasExited AndAlso proc.ExitCode <> 0 Then
+                    MsgBox(If(ingles, "The local ARP cache could not be cleared. This action requires administrator permissions.", "No se ha podido borrar la cache local ARP. Esta acción requiere permisos de administrador."), MsgBoxStyle.Exclamation)
+                ElseIf Not ingles Then
                     MsgBox("Se ha borrado la cache local ARP (Address Resolution Protocol) correctamente.", MsgBoxStyle.Information, "ARPW:N")
                     Lestado.Text = "Se ha lanzado el comando correctamente : netsh interface ip delete arpcache"
                 Else

@@ -78,7 +78,7 @@ Partial Public Class Inicio
                         textoaremplazar = Replace(textoaremplazar, "Móscara", "Máscara")
                         textoaremplazar = Replace(textoaremplazar, "hóbrido", "híbrido")
                         textoaremplazar = Replace(textoaremplazar, "Vónculo", "Vínculo")
-                        textoaremplazar = Replace(textoaremplazar, "vónculo", "Vínculo")
+                        textoaremplazar = Replace(textoaremplazar, "vónculo", "vínculo")
                         textoaremplazar = Replace(textoaremplazar, "Mótrica", "Métrica")
                     Else
                         objReader.ReadLine()
@@ -220,6 +220,7 @@ Partial Public Class Inicio
                     If numerolinea >= 4 Then
                         textoaremplazar = textoaremplazar & objReader.ReadLine & vbNewLine & vbNewLine
                         i = i + 30
+                        textoaremplazar = Replace(textoaremplazar, "�", "ó")
                         textoaremplazar = Replace(textoaremplazar, "especófico", "específico")
                         textoaremplazar = Replace(textoaremplazar, "fósica", "física")
                         textoaremplazar = Replace(textoaremplazar, "automótica", "automática")
@@ -227,7 +228,7 @@ Partial Public Class Inicio
                         textoaremplazar = Replace(textoaremplazar, "Móscara", "Máscara")
                         textoaremplazar = Replace(textoaremplazar, "hóbrido", "híbrido")
                         textoaremplazar = Replace(textoaremplazar, "Vónculo", "Vínculo")
-                        textoaremplazar = Replace(textoaremplazar, "vónculo", "Vínculo")
+                        textoaremplazar = Replace(textoaremplazar, "vónculo", "vínculo")
                         textoaremplazar = Replace(textoaremplazar, "Mótrica", "Métrica")
                     Else
                         objReader.ReadLine()
@@ -280,12 +281,10 @@ Partial Public Class Inicio
             ' A thread starts only once, so each run gets a new one.
             If mihilo.IsAlive = False Then
                 mihilo = New Threading.Thread(AddressOf procesohilo)
-                ' SetApartmentState has to be called before Start.
-                mihilo.SetApartmentState(ApartmentState.MTA)
+                ' SetApartmentState has to be called before Start. The clipboard copy at the end of
+                ' procesohilo needs STA.
+                mihilo.SetApartmentState(ApartmentState.STA)
                 mihilo.Start()
-                ' Join blocks this UI thread until procesohilo returns. That includes the WMI
-                ' queries and up to 7 s of net view.
-                mihilo.Join()
             End If
         Catch
         End Try

@@ -112,7 +112,7 @@ Partial Public Class Inicio
                         mitexto = Replace(mitexto, "Móscara", "Máscara")
                         mitexto = Replace(mitexto, "hóbrido", "híbrido")
                         mitexto = Replace(mitexto, "Vónculo", "Vínculo")
-                        mitexto = Replace(mitexto, "vónculo", "Vínculo")
+                        mitexto = Replace(mitexto, "vónculo", "vínculo")
 
                         mitexto = Replace(mitexto, "Mótrica", "Métrica")
 

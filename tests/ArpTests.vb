@@ -145,6 +145,18 @@ Public Class ArpTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub PruebasLaysEachMacsRowOutInTheGrid()
+        Using f = Start(), db As New SQLiteConnection("Data Source=:memory:")
+            db.Open()
+            Call New SQLiteCommand("CREATE TABLE MACs (oui, CompanyName, countrycode); INSERT INTO MACs VALUES ('00:00:0C', 'Cisco', 'US'), ('00:00:20', 'DIAB', 'SE');", db).ExecuteNonQuery()
+            Dim flags = Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic
+            GetType(inicio.Inicio).GetField("sqlite_conn", flags).SetValue(f, db)
+            GetType(inicio.Inicio).GetMethod("pruebas", flags).Invoke(f, Nothing)
+            Assert.Equal({"00:00:20|DIAB", "00:00:0C|Cisco"}, MegaRows(f).Select(Function(r) String.Join("|", r.Split("|"c).Take(2))))
+        End Using
+    End Sub
+
     <PeerFact>
     Public Sub ClassicViewShowsArpAsATextTable()
         Using f = Start()

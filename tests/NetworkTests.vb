@@ -95,6 +95,11 @@ Public Class NetworkTests
         Using f = OnNetworkTab()
             For Each time In {1, 2}
                 C(f, "RibbonButton4").PerformClick()
+                Dim worker As Threading.Thread = C(f, "mihilo")
+                Assert.True(worker.IsAlive)
+                While worker.IsAlive
+                    Application.DoEvents()
+                End While
                 Dim lines = Text(f).Split({vbNewLine}, StringSplitOptions.None)
                 Assert.Equal("Detectado... Grupo de trabajo ", lines(0))
                 Assert.Equal("Equipo \\" & Environment.MachineName & "\root\cimv2:Win32_ComputerSystem.Name=" & Environment.MachineName, lines(2))
