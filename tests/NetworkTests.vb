@@ -97,9 +97,7 @@ Public Class NetworkTests
                 C(f, "RibbonButton4").PerformClick()
                 Dim worker As Threading.Thread = C(f, "mihilo")
                 Assert.True(worker.IsAlive)
-                While worker.IsAlive
-                    Application.DoEvents()
-                End While
+                worker.Join()
                 Dim lines = Text(f).Split({vbNewLine}, StringSplitOptions.None)
                 Assert.Equal("Detectado... Grupo de trabajo ", lines(0))
                 Assert.Equal("Equipo \\" & Environment.MachineName & "\root\cimv2:Win32_ComputerSystem.Name=" & Environment.MachineName, lines(2))
