@@ -591,7 +591,6 @@ Partial Public Class Inicio
                                     End While
                                 End Using
 
-                                sqlite_conn.Close()
                             Catch ex As Exception
 
                             Finally
