@@ -205,7 +205,7 @@ Partial Public Class Inicio
 
             End If
 
-        Catch error_Renamed As Exception
+        Catch ex As Exception
             MsgBox(Err.Description)
         Finally
             ' Runs on success and on failure, so the connection opened above is always closed.
@@ -403,7 +403,7 @@ Partial Public Class Inicio
                 'Fue cancelar
             End If
 
-        Catch error_Renamed As Exception
+        Catch ex As Exception
         End Try
     End Sub
 
@@ -441,7 +441,7 @@ Partial Public Class Inicio
             'Sistema de copypaste.
             Clipboard.SetText(TusMac.Text)
 
-        Catch error_Renamed As Exception
+        Catch ex As Exception
         End Try
     End Sub
 
@@ -592,7 +592,7 @@ Partial Public Class Inicio
 
             TusMac.Text = Valid_Ping(Tping.TextBoxText)
 
-        Catch error_Renamed As Exception
+        Catch ex As Exception
         End Try
 
     End Sub
@@ -641,7 +641,7 @@ Partial Public Class Inicio
 
             MsgBox("Se encuentra actualizado a la última versión disponible.", MsgBoxStyle.Information, "ACTUALIZADOR ARPW:IN")
 
-        Catch error_Renamed As Exception
+        Catch ex As Exception
         End Try
 
     End Sub
@@ -725,7 +725,7 @@ Partial Public Class Inicio
             End If
 
 
-        Catch error_Renamed As Exception
+        Catch ex As Exception
         End Try
 
 
