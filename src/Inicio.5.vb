@@ -387,17 +387,15 @@ Partial Public Class Inicio
         'Botón salir ó exit.
         Try
 
-            Dim Msgg As String
+            Dim Resultado As MsgBoxResult
 
             If Not ingles Then
-                Msgg = MsgBox("¿ Desea realmente salir?." & vbNewLine & "Recuerde, si el software la ha gustado colabore con el autor. Gracias.", MsgBoxStyle.OkCancel, "Confirmación ARPW:N")
+                Resultado = MsgBox("¿ Desea realmente salir?." & vbNewLine & "Recuerde, si el software la ha gustado colabore con el autor. Gracias.", MsgBoxStyle.OkCancel, "Confirmación ARPW:N")
             Else
-                Msgg = MsgBox(" Do you really want to go out?" & vbNewLine & "Remember, if you liked the software, collaborate with the author. Thank you.", MsgBoxStyle.OkCancel, "ARPW:N Confirmation")
+                Resultado = MsgBox(" Do you really want to go out?" & vbNewLine & "Remember, if you liked the software, collaborate with the author. Thank you.", MsgBoxStyle.OkCancel, "ARPW:N Confirmation")
             End If
 
-            ' MsgBoxResult.Ok is 1. Stored in a String it becomes "1", which VB's loose conversion
-            ' compares equal to 1.
-            If Msgg = 1 Then
+            If Resultado = MsgBoxResult.Ok Then
                 Me.Close()
             Else
                 'Fue cancelar

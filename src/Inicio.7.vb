@@ -650,20 +650,18 @@ Partial Public Class Inicio
 
     Private Sub ribbonOrbMenuItem3_MouseDown(sender As Object, e As MouseEventArgs) Handles ribbonOrbMenuItem3.MouseDown
         Try
-            Dim Result3 As String
+            Dim Resultado As MsgBoxResult
 
             If ingles = False Then
-                ' MsgBox returns a MsgBoxResult, stored here as text. OK is 1, so Result3 holds
-                ' "1", and the comparison below converts it back.
-                Result3 = MsgBox("¿ Desea realmente salir?." & vbCrLf &
+                Resultado = MsgBox("¿ Desea realmente salir?." & vbCrLf &
                                         "Recuerde, si el software la ha gustado colabore con el autor. Gracias.", MsgBoxStyle.OkCancel, "Confirmación ARPW:N")
             Else
-                Result3 = MsgBox("Do you really want to go out?" & vbCrLf &
+                Resultado = MsgBox("Do you really want to go out?" & vbCrLf &
                                         "Remember, if you liked the software, collaborate with the author. Thank you.", MsgBoxStyle.OkCancel, "ARPW:N CONFIRMATION")
 
             End If
 
-            If Result3 = MsgBoxResult.Ok Then Me.Close()
+            If Resultado = MsgBoxResult.Ok Then Me.Close()
         Catch ex As Exception
 
         End Try
