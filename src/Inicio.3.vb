@@ -48,13 +48,13 @@ Partial Public Class Inicio
             ' Lets create the icons
             Dim rect32 As Rectangle = New Rectangle(0, 0, 32, 32)
             Using gp32 As Drawing2D.GraphicsPath = RibbonProfessionalRenderer.RoundRectangle(rect32, 4)
-                For km As Integer = 0 To imgs.Length - 1
+                For index As Integer = 0 To imgs.Length - 1
                     ' Lest create the bitmap
                     Dim bm As New Bitmap(32, 32)
                     Using g As Graphics = Graphics.FromImage(bm)
                         g.SmoothingMode = Drawing2D.SmoothingMode.AntiAlias
                         ' Calculate the color by multiplying the index with 255 / imgs array length
-                        Using brsh As SolidBrush = New SolidBrush(Color.FromArgb(255, km * CInt(255 / imgs.Length), 0))
+                        Using brsh As SolidBrush = New SolidBrush(Color.FromArgb(255, index * CInt(255 / imgs.Length), 0))
                             g.FillPath(brsh, gp)
                         End Using
                         Using pn As New Pen(Color.White, 3)
@@ -64,10 +64,10 @@ Partial Public Class Inicio
                         ' of the wide border.
                         g.DrawPath(Pens.Wheat, gp)
                         ' Captions start at 1, so the images read 1 to 256.
-                        g.DrawString(Convert.ToString(km + 1), Me.Font, Brushes.White, New Point(10, 10))
+                        g.DrawString(Convert.ToString(index + 1), Me.Font, Brushes.White, New Point(10, 10))
                     End Using
                     ' Add some image
-                    imgs(km) = bm
+                    imgs(index) = bm
                     ' Create a RibbonButton with that image
                     Dim rb As RibbonButton = New RibbonButton()
                     rb.Image = bm
@@ -78,45 +78,45 @@ Partial Public Class Inicio
         ' that is usufull when there are lots of buttons with images. We will create a list
         ' with a button for each image previously created
         rbl = New RibbonButtonList()
-        For mtx As Integer = 0 To imgs.Length - 1
+        For index As Integer = 0 To imgs.Length - 1
             Dim rb2 As RibbonButton = New RibbonButton()
-            rb2.Image = imgs(mtx)
+            rb2.Image = imgs(index)
             ' Add the button to the list
             rbl.Buttons.Add(rb2)
         Next
         ' ********************************* Create color blocks list ********************************************
         ' We create an array of RibbonButtons filled with Bitmaps of random color blocks
-        Dim forListRed(30) As RibbonButton
+        Dim blockButtons(30) As RibbonButton
         Dim fwidth As Integer = 16
         Dim blocksCount As Integer = 4
         Dim blocksSpace As Integer = 2
-        For i As Integer = 0 To forListRed.Length - 1
+        For i As Integer = 0 To blockButtons.Length - 1
             ' Each strip is (16 + 2) * 4 = 72 pixels wide. It is one pixel taller than a block
             ' because DrawRectangle covers width + 1 pixels.
             Dim bmBlocks As Bitmap = New Bitmap((fwidth + blocksSpace) * blocksCount, fwidth + 1)
             ' Get random colors to paint the image
-            Dim random() As String = New String(blocksCount - 1) {}
+            Dim colorNames() As String = New String(blocksCount - 1) {}
             Using gd As Graphics = Graphics.FromImage(bmBlocks)
-                For ip As Integer = 0 To blocksCount - 1
+                For block As Integer = 0 To blocksCount - 1
                     Dim c As Color = GetRandomColor(rand)
                     ' The caption lists the colour names in the same order as the blocks.
-                    random(ip) = c.Name
+                    colorNames(block) = c.Name
                     Using brs As SolidBrush = New SolidBrush(c)
-                        gd.FillRectangle(brs, New Rectangle(ip * (fwidth + blocksSpace), 0, fwidth, fwidth))
+                        gd.FillRectangle(brs, New Rectangle(block * (fwidth + blocksSpace), 0, fwidth, fwidth))
                     End Using
                     ' The outline is drawn after the fill so the fill does not cover it.
-                    gd.DrawRectangle(Pens.Gray, New Rectangle(ip * (fwidth + blocksSpace), 0, fwidth, fwidth))
+                    gd.DrawRectangle(Pens.Gray, New Rectangle(block * (fwidth + blocksSpace), 0, fwidth, fwidth))
                 Next
             End Using
             ' Every button gets the same 72x17 image size.
-            forListRed(i) = New RibbonButton(bmBlocks)
-            forListRed(i).Text = String.Join(", ", random)
+            blockButtons(i) = New RibbonButton(bmBlocks)
+            blockButtons(i).Text = String.Join(", ", colorNames)
             ' Create images of the same size
-            forListRed(i).MaxSizeMode = RibbonElementSizeMode.Medium
-            forListRed(i).MinSizeMode = RibbonElementSizeMode.Medium
+            blockButtons(i).MaxSizeMode = RibbonElementSizeMode.Medium
+            blockButtons(i).MinSizeMode = RibbonElementSizeMode.Medium
         Next
 
-        rbx = New RibbonButtonList(forListRed)
+        rbx = New RibbonButtonList(blockButtons)
 
         rbx.FlowToBottom = False
         ' In this case we prefer not to display the vertical scroll bar in case there isn't enought items
