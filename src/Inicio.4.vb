@@ -400,7 +400,7 @@ Partial Public Class Inicio
             Dim sProceso As New System.Diagnostics.Process
 
             processOutput = New System.Text.StringBuilder
-            Dim escribirnumero As String = "/C arp.exe -a>fichero.txt"
+            Dim orden As String = "/C arp.exe -a>fichero.txt"
             Dim processInfo As New ProcessStartInfo()
 
             'ProcessWindowStyle.Minimized | Maximizada | Normal | Hidden
@@ -412,7 +412,7 @@ Partial Public Class Inicio
                 .WorkingDirectory = Environment.GetEnvironmentVariable("TEMP")
                 .Verb = "runas"
                 .FileName = "cmd.exe"
-                .Arguments = escribirnumero
+                .Arguments = orden
 
                 .RedirectStandardOutput = True
                 .RedirectStandardError = True
@@ -543,10 +543,10 @@ Partial Public Class Inicio
                             x = Replace(x, "-", ":").Trim ''' - a :
 
                             Dim splitstrings = x.Split("|")
-                            Dim DirIP As String = splitstrings(1).ToString.Trim
+                            Dim DirMAC As String = splitstrings(1).ToString.Trim
                             ' The OUI is the first eight characters, upper-cased. For example,
                             ' "aa:bb:cc:dd:ee:ff" becomes "AA:BB:CC".
-                            Dim oui As String = DirIP.Substring(0, 8).ToUpper
+                            Dim oui As String = DirMAC.Substring(0, 8).ToUpper
                             Dim DataAdapter6 As New SQLiteDataAdapter
                             Dim DataTable6 As New DataTable
                             Dim Consulta6 As String

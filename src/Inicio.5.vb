@@ -425,9 +425,9 @@ Partial Public Class Inicio
             'Function Call.
             Dim dire As String() = LocalIPs()
 
-            Dim kk As String
-            For Each kk In dire
-                TusMac.Text = TusMac.Text & kk & vbNewLine
+            Dim direccion As String
+            For Each direccion In dire
+                TusMac.Text = TusMac.Text & direccion & vbNewLine
             Next
 
             If Not ingles Then

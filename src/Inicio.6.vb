@@ -168,15 +168,15 @@ Partial Public Class Inicio
 
             Dim query As New System.Management.ObjectQuery("select * from Win32_ComputerSystem ")
             Dim equipos As New System.Management.ManagementObjectSearcher(query)
-            Dim objNIC As System.Management.ManagementObject
+            Dim objSistema As System.Management.ManagementObject
             ' The first searcher supplies the WorkGroup property. For the second, ToString of each
             ' object yields its WMI path.
-            For Each objNIC In objWMIService.Get()
-                TusMac.Text = TusMac.Text & objNIC("WorkGroup") & vbNewLine
+            For Each objSistema In objWMIService.Get()
+                TusMac.Text = TusMac.Text & objSistema("WorkGroup") & vbNewLine
             Next
 
-            For Each iP As System.Management.ManagementBaseObject In equipos.Get()
-                TusMac.Text = TusMac.Text & "Equipo " & iP.ToString & vbNewLine
+            For Each equipo As System.Management.ManagementBaseObject In equipos.Get()
+                TusMac.Text = TusMac.Text & "Equipo " & equipo.ToString & vbNewLine
             Next
             Dim prcEquiposred As New Process()
             processOutput = New StringBuilder
@@ -253,13 +253,13 @@ Partial Public Class Inicio
 
             Dim query As New System.Management.ObjectQuery("select * from Win32_ComputerSystem ")
             Dim equipos As New System.Management.ManagementObjectSearcher(query)
-            Dim objNIC As System.Management.ManagementObject
-            For Each objNIC In objWMIService.Get()
-                TusMac.Text = TusMac.Text & objNIC("WorkGroup") & vbNewLine
+            Dim objSistema As System.Management.ManagementObject
+            For Each objSistema In objWMIService.Get()
+                TusMac.Text = TusMac.Text & objSistema("WorkGroup") & vbNewLine
             Next
 
-            For Each iP As System.Management.ManagementBaseObject In equipos.Get()
-                TusMac.Text = TusMac.Text & "Equipo " & iP.ToString & vbNewLine
+            For Each equipo As System.Management.ManagementBaseObject In equipos.Get()
+                TusMac.Text = TusMac.Text & "Equipo " & equipo.ToString & vbNewLine
             Next
             ' This lets procesohilo, running on mihilo, write TusMac.Text without
             ' InvalidOperationException.
@@ -297,8 +297,8 @@ Partial Public Class Inicio
         Dim query As New System.Management.ObjectQuery("select * from Win32_ComputerSystem ")
         Dim equipos As New System.Management.ManagementObjectSearcher(query)
         Dim cpuObject As System.Management.ManagementObject
-        For Each iP As System.Management.ManagementBaseObject In equipos.Get
-            cpuObject = iP
+        For Each equipo As System.Management.ManagementBaseObject In equipos.Get
+            cpuObject = equipo
             Return cpuObject
         Next
         Return Nothing
@@ -498,11 +498,11 @@ Partial Public Class Inicio
     ''' that path.
     ''' </summary>
     Private Function nombrehost(ByVal ip As String) As String
-        Dim Tiempo As IPHostEntry
+        Dim ipEntry As IPHostEntry
         Try
             Dim resp As New StringBuilder
-            Tiempo = Dns.GetHostEntry(ip)
-            nombrehost = Tiempo.HostName().ToString
+            ipEntry = Dns.GetHostEntry(ip)
+            nombrehost = ipEntry.HostName().ToString
         Catch ex As Exception
         End Try
     End Function

@@ -316,7 +316,7 @@ Partial Public Class Inicio
     Private Sub Megagrid_MGClickCheckBox(s As Object, e As NET.MegaGrid.CheckBoxEventArgs) Handles Megagrid.MGClickCheckBox
         Try
             Dim currGridIndex, rowCount, founded, fila, columna As Int32
-            Dim fabric As String
+            Dim filaMarcada As String
             Dim DataGridViewRow1 As DataGridViewRow
             Dim interfaz, direccion As String
 
@@ -332,7 +332,7 @@ Partial Public Class Inicio
             founded = 0
 
             Dim res As String
-            fabric = ""
+            filaMarcada = ""
 
 
             res = "Checked Rows List"
@@ -342,10 +342,10 @@ Partial Public Class Inicio
                 ' Only the first 17 checked rows are looked at, and only those with fila below 0.
                 ' The columna of the last such row wins.
                 If (row < 17 AndAlso fila < 0) Then
-                    fabric = Convert.ToString(columna)
+                    filaMarcada = Convert.ToString(columna)
                 End If
             Next
-            If fabric = "" Then fabric = "No Data"
+            If filaMarcada = "" Then filaMarcada = "No Data"
 
             ' The filter of a search is removed so DataGridView2 holds the rows of Megagrid again.
             BindingSource1.RemoveFilter()
@@ -353,9 +353,9 @@ Partial Public Class Inicio
             ' founded counts rows until it reaches that index. If the grid has fewer rows,
             ' interfaz and direccion stay Nothing.
             For Each DataGridViewRow1 In DataGridView2.Rows
-                ' fabric holds a row index as text. If no checked row set it, it is "No Data",
+                ' filaMarcada holds a row index as text. If no checked row set it, it is "No Data",
                 ' CDbl throws here, and the empty Catch ends the handler with nothing resolved.
-                If (CDbl(fabric) = founded) Then
+                If (CDbl(filaMarcada) = founded) Then
                     interfaz = DataGridViewRow1.Cells(0).Value
                     ' In VB a Nothing string equals "", so a missing value also gets the
                     ' placeholder.
@@ -375,24 +375,24 @@ Partial Public Class Inicio
 
             Megagrid.Refresh()
 
-            Dim nombbrehostena, nombbredend As String
+            Dim nombreInterfaz, nombreDireccion As String
 
-            nombbrehostena = nombrehost(interfaz)
-            nombbredend = nombrehost(direccion)
-            If nombbrehostena = "" Then nombbrehostena = "Sin resolver"
-            If nombbredend = "" Then nombbredend = "sin resolver"
+            nombreInterfaz = nombrehost(interfaz)
+            nombreDireccion = nombrehost(direccion)
+            If nombreInterfaz = "" Then nombreInterfaz = "Sin resolver"
+            If nombreDireccion = "" Then nombreDireccion = "sin resolver"
             If ingles = False Then
-                MsgBox("El nombre de la interfaz es: " & nombbrehostena & " y el de la dirección es: " & nombbredend, MsgBoxStyle.Information,
+                MsgBox("El nombre de la interfaz es: " & nombreInterfaz & " y el de la dirección es: " & nombreDireccion, MsgBoxStyle.Information,
                        "RESOLUCION AUTOMATICA ARPWIN")
             Else
-                MsgBox("The name of the interface is: " & nombbrehostena & " and the address is: " & nombbredend, MsgBoxStyle.Information,
+                MsgBox("The name of the interface is: " & nombreInterfaz & " and the address is: " & nombreDireccion, MsgBoxStyle.Information,
                        "RESOLUCION AUTOMATICA ARPWIN")
 
             End If
             ' This lets the form repaint after the message box closes, before the status text
             ' changes.
             Application.DoEvents()
-            Lestado.Text = "Se han resuelto las direcciones de la interfaz " & nombbrehostena & " y de la dirección " & nombbredend
+            Lestado.Text = "Se han resuelto las direcciones de la interfaz " & nombreInterfaz & " y de la dirección " & nombreDireccion
 
             Megagrid.SetCheckedRow(-1, 0, founded, False)
 
@@ -402,31 +402,31 @@ Partial Public Class Inicio
     End Sub
 
     Private Sub RibbonButton16_Click(sender As Object, e As EventArgs) Handles RibbonButton16.Click
-        Dim myCommand17 As SQLiteCommand
+        Dim myCommand As SQLiteCommand
         Try
             DataGridView1.Visible = True
             TusMac.Visible = False
             Megagrid.Visible = False
             PanelAcerca.Visible = False
             PanelOpciones.Visible = False
-            Dim myAdapter16 As New SQLiteDataAdapter()
+            Dim myAdapter As New SQLiteDataAdapter()
             Dim myData As New DataTable
             Dim myCount As Integer
-            Dim myDataReader16 As SQLiteDataReader
-            Dim sql18 = "SELECT * FROM MACs WHERE companyname LIKE @filtro;"
+            Dim myDataReader As SQLiteDataReader
+            Dim sql = "SELECT * FROM MACs WHERE companyname LIKE @filtro;"
             ruta = Application.StartupPath & "\data.db"
             sqlite_conn = New SQLiteConnection("Data Source=" & ruta & ";Version=3;")
             sqlite_conn.Open()
-            myCommand17 = New SQLiteCommand(sql18, sqlite_conn)
+            myCommand = New SQLiteCommand(sql, sqlite_conn)
             ' The search text goes in as a parameter, never into the SQL string. The % on both
             ' sides makes it a substring match, and empty text matches every row with a non-null
             ' companyname. SQLite's LIKE ignores case only for ASCII letters.
-            myCommand17.Parameters.AddWithValue("@filtro", "%" & Porfabricante.TextBoxText & "%")
-            myAdapter16.SelectCommand = myCommand17
-            myAdapter16.Fill(myData)
+            myCommand.Parameters.AddWithValue("@filtro", "%" & Porfabricante.TextBoxText & "%")
+            myAdapter.SelectCommand = myCommand
+            myAdapter.Fill(myData)
             DataGridView1.DataSource = myData
-            myDataReader16 = myCommand17.ExecuteReader()
-            myDataReader16.Close()
+            myDataReader = myCommand.ExecuteReader()
+            myDataReader.Close()
             DataGridView1.Visible = True
             ' The count runs with the same pattern, so it matches the rows loaded into myData.
             Using countCmd = sqlite_conn.CreateCommand
@@ -478,30 +478,30 @@ Partial Public Class Inicio
     End Sub
 
     Private Sub RibbonButton17_Click(sender As Object, e As EventArgs) Handles RibbonButton17.Click
-        Dim myCommand17 As SQLiteCommand
+        Dim myCommand As SQLiteCommand
         Try
             DataGridView1.Visible = True
             TusMac.Visible = False
             Megagrid.Visible = False
             PanelAcerca.Visible = False
             PanelOpciones.Visible = False
-            Dim myAdapter16 As New SQLiteDataAdapter()
+            Dim myAdapter As New SQLiteDataAdapter()
             Dim myData As New DataTable
             Dim myCount As Integer
-            Dim myDataReader16 As SQLiteDataReader
-            Dim sql18 = "SELECT * FROM MACs WHERE countrycode LIKE @filtro;"
+            Dim myDataReader As SQLiteDataReader
+            Dim sql = "SELECT * FROM MACs WHERE countrycode LIKE @filtro;"
             ruta = Application.StartupPath & "\data.db"
             sqlite_conn = New SQLiteConnection("Data Source=" & ruta & ";Version=3;")
             sqlite_conn.Open()
-            myCommand17 = New SQLiteCommand(sql18, sqlite_conn)
+            myCommand = New SQLiteCommand(sql, sqlite_conn)
             ' This is a substring match on the country code: a single letter such as S matches
             ' both ES and US.
-            myCommand17.Parameters.AddWithValue("@filtro", "%" & Porpais.TextBoxText & "%")
-            myAdapter16.SelectCommand = myCommand17
-            myAdapter16.Fill(myData)
+            myCommand.Parameters.AddWithValue("@filtro", "%" & Porpais.TextBoxText & "%")
+            myAdapter.SelectCommand = myCommand
+            myAdapter.Fill(myData)
             DataGridView1.DataSource = myData
-            myDataReader16 = myCommand17.ExecuteReader()
-            myDataReader16.Close()
+            myDataReader = myCommand.ExecuteReader()
+            myDataReader.Close()
             DataGridView1.Visible = True
             Using countCmd = sqlite_conn.CreateCommand
                 countCmd.CommandText = "SELECT COUNT(*) FROM MACs WHERE countrycode LIKE @filtro;"
