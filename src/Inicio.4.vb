@@ -88,13 +88,10 @@ Partial Public Class Inicio
 
             If System.IO.File.Exists(ruta) = True Then
                 Dim objReader1 As New System.IO.StreamReader(ruta)
-                Dim i As Integer
                 Dim ListaCompleta As String
-                i = 1
                 ListaCompleta = vbCrLf & vbCrLf
                 Do While objReader1.Peek() <> -1
                     ListaCompleta = ListaCompleta & objReader1.ReadLine() & Chr(13) & Chr(10) & Chr(13) & Chr(10)
-                    i = i + 1
                 Loop
 
                 If ingles = False Then

@@ -47,8 +47,6 @@ Partial Public Class Inicio
 
             Dim line As String
             Dim fila As Integer = 0
-            Dim celda As Integer = 0
-            Dim filasConfiguradas As Integer = 0
 
             'Crear un ArrayList of Rows.
             Dim arrRows As New System.Collections.ArrayList  'ArrayList de Filas
@@ -84,9 +82,7 @@ Partial Public Class Inicio
                     Dim c As String = celdas(indiceCelda)
                     c = c.Trim()
                     Megagrid.ConfigureCellText(-1, -1, indiceFila, indiceCelda, c.ToString(), False, "", False, "", False, "", False, 1, 1, -1)
-                    celda += 1
                 Next
-                filasConfiguradas += 1
             Next
 
 
@@ -246,8 +242,7 @@ Partial Public Class Inicio
             ' The ">" redirection is done by cmd inside WorkingDirectory, which is why the file is
             ' read back from TEMP below. getmac's output goes to the file, so OutputHandler
             ' receives little or nothing.
-            Dim originalText As String = "/C " & "getmac.exe" & " " & "/v" & ">ficheromac.txt"
-            Dim argument As String = originalText
+            Dim argument As String = "/C " & "getmac.exe" & " " & "/v" & ">ficheromac.txt"
             Pstartinfo.WindowStyle = ProcessWindowStyle.Hidden
 
             With Pstartinfo
@@ -276,26 +271,22 @@ Partial Public Class Inicio
             proc.WaitForExit(3000)
 
             Dim fichero As String = Environment.GetEnvironmentVariable("TEMP") & "\ficheromac.txt"
-            Dim path As String = fichero
 
 
-            If System.IO.File.Exists(path) = True Then
+            If System.IO.File.Exists(fichero) = True Then
 
-                Dim objReader As New IO.StreamReader(path)
+                Dim objReader As New IO.StreamReader(fichero)
                 Dim linea As Integer = 1
 
                 Dim RECOGER As String = vbNewLine & "Nombre | Adaptador | Dirección Física | Nombre del transporte." & vbNewLine & "-------------------------------------------------------------------------------------------------------------" & vbNewLine 'cabecera del fichero
 
                 Do While objReader.Peek() <> -1
-                    Dim columna As Integer = 30  ' La columna de inicio
-
                     ' The first three lines are skipped; all later lines, blank ones included, are
                     ' appended.
                     If linea >= 4 Then
 
                         RECOGER = RECOGER & objReader.ReadLine() & vbNewLine & vbNewLine
 
-                        columna = columna + 30 'aumenta la columna
                         ' These replacements run over the whole accumulated text on every pass, so
                         ' earlier lines are reprocessed each time. The padded separator "  |  "
                         ' collapses back to "|" and is padded again, which keeps the result
@@ -420,8 +411,6 @@ Partial Public Class Inicio
             End If
 
             'Local IP Info
-            Dim IPsDérecho As String = "PCName"
-
             'Function Call.
             Dim dire As String() = LocalIPs()
 
@@ -490,8 +479,7 @@ Partial Public Class Inicio
             Pstartinfo = New ProcessStartInfo
             ' chcp 65001 switches the console to UTF-8 before ipconfig runs, so the file matches
             ' the StreamReader's default UTF-8 decoding.
-            Dim originalText As String = "/C " & "chcp 65001 & ipconfig.exe" & " " & "/all" & ">ficheroconfig.txt"
-            Dim argument As String = originalText
+            Dim argument As String = "/C " & "chcp 65001 & ipconfig.exe" & " " & "/all" & ">ficheroconfig.txt"
             Pstartinfo.WindowStyle = ProcessWindowStyle.Hidden
 
             With Pstartinfo
@@ -519,26 +507,20 @@ Partial Public Class Inicio
             proc.WaitForExit(3000)
 
             Dim fichero As String = Environment.GetEnvironmentVariable("TEMP") & "\ficheroconfig.txt"
-            Dim path As String = fichero
 
 
-            If System.IO.File.Exists(path) = True Then
+            If System.IO.File.Exists(fichero) = True Then
 
-                Dim objReader As New IO.StreamReader(path)
-                Dim linea As Integer = 1
+                Dim objReader As New IO.StreamReader(fichero)
 
                 Dim RECOGER As String
                 RECOGER = "-----------------------------    GENERADO CON ARPWIN    ---------------------" & vbNewLine
 
                 Do While objReader.Peek() <> -1
-                    Dim columna As Integer = 30  ' La columna de inicio
-
-
                     ' As in the getmac button, each pass reprocesses the whole accumulated text,
                     ' not only the new line.
                     RECOGER = RECOGER & objReader.ReadLine() & vbNewLine
 
-                    columna = columna + 30 'aumenta la columna
                     RECOGER = Replace(RECOGER, "     ", "|")
                     RECOGER = Replace(RECOGER, "  ", "|")
                     RECOGER = Replace(RECOGER, "|||", "|")
@@ -558,8 +540,6 @@ Partial Public Class Inicio
                     RECOGER = Replace(RECOGER, "hóbrido", "híbrido")
                     RECOGER = Replace(RECOGER, "Vónculo", "Vínculo")
 
-
-                    linea = linea + 1
                 Loop
 
                 Lestado.Text = "Se ha cargado el fichero ipconfig /all. Se ha copiado al portapapeles para su compartición."
@@ -675,9 +655,7 @@ Partial Public Class Inicio
                 ' CMD opciones. /A:  = /C Ejecuta y cierra; o /K ejecuta y deja abierto el CMD.-
                 Dim Pstartinfo As ProcessStartInfo
                 Pstartinfo = New ProcessStartInfo
-                Dim originalText As String = "/C " & "netsh interface ip delete arpcache"
-
-                Dim argument As String = originalText
+                Dim argument As String = "/C " & "netsh interface ip delete arpcache"
 
                 Pstartinfo.WindowStyle = ProcessWindowStyle.Hidden
 

@@ -49,16 +49,13 @@ Partial Public Class Inicio
             If File.Exists(rutaficheroborrar) Then
                 Dim objReader As StreamReader
                 objReader = New StreamReader(rutaficheroborrar)
-                Dim i As Integer
                 Dim numerolinea As Integer
                 numerolinea = 1
                 Dim textoaremplazar As String = Nothing
                 textoaremplazar = ":: ================================================ TABLA DE RUTAS ============================================= ::" & vbNewLine & vbNewLine
                 Do While objReader.Peek() <> -1
-                    i = 30
                     If numerolinea >= 4 Then
                         textoaremplazar = textoaremplazar & objReader.ReadLine & vbNewLine & vbNewLine
-                        i = i + 30
                         textoaremplazar = Replace(textoaremplazar, "     ", "|")
                         textoaremplazar = Replace(textoaremplazar, "  ", "|")
                         textoaremplazar = Replace(textoaremplazar, "|||", "|")
@@ -210,16 +207,13 @@ Partial Public Class Inicio
             If File.Exists(rutaficheroborrar) Then
                 Dim objReader As StreamReader
                 objReader = New StreamReader(rutaficheroborrar)
-                Dim i As Integer
                 Dim numerolinea As Integer
                 numerolinea = 1
                 Dim textoaremplazar As String = Nothing
                 textoaremplazar = ":: ================================================ EQUIPOS EN LA RED ============================================= ::" & vbNewLine & vbNewLine
                 Do While objReader.Peek() <> -1
-                    i = 30
                     If numerolinea >= 4 Then
                         textoaremplazar = textoaremplazar & objReader.ReadLine & vbNewLine & vbNewLine
-                        i = i + 30
                         textoaremplazar = Replace(textoaremplazar, "�", "ó")
                         textoaremplazar = Replace(textoaremplazar, "especófico", "específico")
                         textoaremplazar = Replace(textoaremplazar, "fósica", "física")
@@ -296,10 +290,8 @@ Partial Public Class Inicio
     Public Function objGetComputerSystem() As System.Management.ManagementObject
         Dim query As New System.Management.ObjectQuery("select * from Win32_ComputerSystem ")
         Dim equipos As New System.Management.ManagementObjectSearcher(query)
-        Dim cpuObject As System.Management.ManagementObject
         For Each equipo As System.Management.ManagementBaseObject In equipos.Get
-            cpuObject = equipo
-            Return cpuObject
+            Return equipo
         Next
         Return Nothing
     End Function
@@ -500,7 +492,6 @@ Partial Public Class Inicio
     Private Function nombrehost(ByVal ip As String) As String
         Dim ipEntry As IPHostEntry
         Try
-            Dim resp As New StringBuilder
             ipEntry = Dns.GetHostEntry(ip)
             nombrehost = ipEntry.HostName().ToString
         Catch ex As Exception

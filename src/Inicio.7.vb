@@ -61,30 +61,24 @@ Partial Public Class Inicio
             CmdProcess.WaitForExit()
 
             Dim filepath As String = Application.StartupPath & "\ips.txt"
-            Dim output As String
             Dim Texto As String
-            Dim longitud As Integer
-            output = filepath
-            Dim nombrefichero = output
             ' When the batch left no ips.txt, the text box, status and clipboard are left as they
             ' were.
-            If System.IO.File.Exists(nombrefichero) = True Then
+            If System.IO.File.Exists(filepath) = True Then
 
-                Dim fic As New System.IO.StreamReader(nombrefichero)
+                Dim fic As New System.IO.StreamReader(filepath)
 
                 Dim j As Integer = 1
                 Dim mitexto As String
                 mitexto = ":: ================================================ RUTAS EN LA RED ============================================= ::" & vbCrLf & vbCrLf
                 ' recorremos el fichero hasta el final
                 Do While fic.Peek <> -1
-                    longitud = 30
                     ' j starts at 1, so the first three lines of the file are read and dropped.
                     ' From the fourth line on, each line is kept and followed by a blank line.
                     If j >= 4 Then
                         Texto = fic.ReadLine
 
                         mitexto = mitexto & Texto & vbCrLf & vbCrLf
-                        longitud = longitud + 30
 
                         ' The whole accumulated text is rewritten on every pass, not only the new
                         ' line. Any run of two or more spaces ends up as one "|", which is then
@@ -331,11 +325,8 @@ Partial Public Class Inicio
             columna = 0
             founded = 0
 
-            Dim res As String
             filaMarcada = ""
 
-
-            res = "Checked Rows List"
             For row = 0 To rowCount - 1
                 Megagrid.GetCheckedRowAt(currGridIndex, row, fila, columna, founded)
 
