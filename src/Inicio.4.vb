@@ -91,7 +91,7 @@ Partial Public Class Inicio
                 Dim ListaCompleta As String
                 ListaCompleta = vbCrLf & vbCrLf
                 Do While objReader1.Peek() <> -1
-                    ListaCompleta = ListaCompleta & objReader1.ReadLine() & Chr(13) & Chr(10) & Chr(13) & Chr(10)
+                    ListaCompleta = ListaCompleta & objReader1.ReadLine() & vbCrLf & vbCrLf
                 Loop
 
                 If ingles = False Then
@@ -127,9 +127,9 @@ Partial Public Class Inicio
 
                         If (x2 = "") And ni = 0 Then
                             If ingles = False Then
-                                TusMac.Text = " |----- Interfaz ----- |  -------Dirección física -------| ----- Tipo -------|" & Chr(13) & Chr(10) & TusMac.Text
+                                TusMac.Text = " |----- Interfaz ----- |  -------Dirección física -------| ----- Tipo -------|" & vbCrLf & TusMac.Text
                             Else
-                                TusMac.Text = " |----- Interface ----- |  -------Physical address -------| ----- Type -------|" & Chr(13) & Chr(10) & TusMac.Text
+                                TusMac.Text = " |----- Interface ----- |  -------Physical address -------| ----- Type -------|" & vbCrLf & TusMac.Text
                             End If
                         End If
 
@@ -161,16 +161,16 @@ Partial Public Class Inicio
                         ' Interface header lines get a blank line before them and two after, which
                         ' separates each interface block. A line shorter than three characters
                         ' throws here and ends the listing through the outer Catch.
-                        If valores(ni).Substring(0, 3) = "Int" Then valores(ni) = Chr(13) & Chr(10) & valores(ni)
+                        If valores(ni).Substring(0, 3) = "Int" Then valores(ni) = vbCrLf & valores(ni)
 
                         If valores(ni).Substring(0, 3) = "Int" Then
                             If ni > 2 Then
-                                TusMac.Text = TusMac.Text & valores(ni) & Chr(13) & Chr(10) & Chr(13) & Chr(10)
+                                TusMac.Text = TusMac.Text & valores(ni) & vbCrLf & vbCrLf
                             Else
-                                TusMac.Text = TusMac.Text & valores(ni) & Chr(13) & Chr(10) & Chr(13) & Chr(10)
+                                TusMac.Text = TusMac.Text & valores(ni) & vbCrLf & vbCrLf
                             End If
                         Else
-                            TusMac.Text = TusMac.Text & valores(ni) & Chr(13) & Chr(10)
+                            TusMac.Text = TusMac.Text & valores(ni) & vbCrLf
                         End If
 
                         ni = ni + 1
