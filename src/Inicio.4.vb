@@ -185,9 +185,9 @@ Partial Public Class Inicio
 
 
             If ingles = False Then
-                Lestado.Text = "Se han cargado las interfaces del sistema correctamente. Actualizado a " & CType(Date.Now, String)
+                Lestado.Text = "Se han cargado las interfaces del sistema correctamente. Actualizado a " & Date.Now
             Else
-                Lestado.Text = "The system interfaces have been loaded successfully. Updated to " & CType(Date.Now, String)
+                Lestado.Text = "The system interfaces have been loaded successfully. Updated to " & Date.Now
             End If
 
         Catch ex As Exception
@@ -340,7 +340,7 @@ Partial Public Class Inicio
             For j As Integer = 0 To CellStr.Length - 1 - 1 Step 1
                 Dim str = CellStr(j)
                 str = str.Trim
-                Megagrid.ConfigureCellText(-1, -1, x, i, str.ToString, False, "", False, "", False, "", False, 1, 2, -1)
+                Megagrid.ConfigureCellText(-1, -1, x, i, str, False, "", False, "", False, "", False, 1, 2, -1)
                 i += 1
             Next
 
@@ -540,7 +540,7 @@ Partial Public Class Inicio
                             x = Replace(x, "-", ":").Trim ''' - a :
 
                             Dim splitstrings = x.Split("|")
-                            Dim DirMAC As String = splitstrings(1).ToString.Trim
+                            Dim DirMAC As String = splitstrings(1).Trim
                             ' The OUI is the first eight characters, upper-cased. For example,
                             ' "aa:bb:cc:dd:ee:ff" becomes "AA:BB:CC".
                             Dim oui As String = DirMAC.Substring(0, 8).ToUpper
@@ -610,9 +610,9 @@ Partial Public Class Inicio
         End If
 
         If ingles = False Then
-            Lestado.Text = "Bienvenid@s a ARPW:N. Se ha iniciado el entono de forma correcta. Se ha cargado la tabla de ARP del sistema. Consulta actualizada a " & CType(Date.Now, String)
+            Lestado.Text = "Bienvenid@s a ARPW:N. Se ha iniciado el entono de forma correcta. Se ha cargado la tabla de ARP del sistema. Consulta actualizada a " & Date.Now
         Else
-            Lestado.Text = "Welcome to ARPW:N. The environment has started correctly. The system ARP table has been loaded. Consultation updated to " & CType(Date.Now, String)
+            Lestado.Text = "Welcome to ARPW:N. The environment has started correctly. The system ARP table has been loaded. Consultation updated to " & Date.Now
         End If
 
 

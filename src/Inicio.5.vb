@@ -81,7 +81,7 @@ Partial Public Class Inicio
                 For indiceCelda As Integer = 0 To celdas.Length - 1
                     Dim c As String = celdas(indiceCelda)
                     c = c.Trim()
-                    Megagrid.ConfigureCellText(-1, -1, indiceFila, indiceCelda, c.ToString(), False, "", False, "", False, "", False, 1, 1, -1)
+                    Megagrid.ConfigureCellText(-1, -1, indiceFila, indiceCelda, c, False, "", False, "", False, "", False, 1, 1, -1)
                 Next
             Next
 
@@ -194,9 +194,9 @@ Partial Public Class Inicio
                 Next
 
                 If Not ingles Then
-                    Lestado.Text = "Se ha procedido a guardar " & CStr(registros_insertados) & " registros en la tabla HistoricoARP de la base SQLlite " & ruta & " . Ahora :" & CStr(DateTime.Now)
+                    Lestado.Text = "Se ha procedido a guardar " & registros_insertados & " registros en la tabla HistoricoARP de la base SQLlite " & ruta & " . Ahora :" & DateTime.Now
                 Else
-                    Lestado.Text = "We have proceeded to save " & CStr(registros_insertados) & " records in the HistoricoARP table of the SQLlite database " & ruta & " . Right now :" & CStr(DateTime.Now)
+                    Lestado.Text = "We have proceeded to save " & registros_insertados & " records in the HistoricoARP table of the SQLlite database " & ruta & " . Right now :" & DateTime.Now
                 End If
 
             End If

@@ -493,7 +493,7 @@ Partial Public Class Inicio
         Dim ipEntry As IPHostEntry
         Try
             ipEntry = Dns.GetHostEntry(ip)
-            nombrehost = ipEntry.HostName().ToString
+            nombrehost = ipEntry.HostName
         Catch ex As Exception
         End Try
     End Function

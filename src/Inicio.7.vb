@@ -220,7 +220,7 @@ Partial Public Class Inicio
         Catch ex As Exception
             ' An invalid expression, such as an unknown column name, lands here. The message is
             ' shown and 0 is returned, the same value as for no matches.
-            MsgBox(ex.Message.ToString, MsgBoxStyle.Critical)
+            MsgBox(ex.Message, MsgBoxStyle.Critical)
         End Try
         Return 0
     End Function
