@@ -1,6 +1,6 @@
 Imports System.Data.SQLite
 
-''' <summary>The start and the ARP table: J0 to J7 of the job list, and the rules they rest on.</summary>
+''' <summary>The start and the ARP table, and the rules they rest on.</summary>
 Public Class ArpTests
 
     <Fact>

@@ -1,4 +1,4 @@
-''' <summary>About, help, options, language, orb style, exit and the view switches: J22 to J29 of the job list.</summary>
+''' <summary>About, help, options, language, orb style, exit and the view switches.</summary>
 Public Class FormTests
 
     <Fact>

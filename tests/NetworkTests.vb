@@ -1,7 +1,7 @@
 Imports System.Net
 Imports System.Net.Sockets
 
-''' <summary>The network utilities: J13 to J21 of the job list.</summary>
+''' <summary>The network utilities.</summary>
 Public Class NetworkTests
 
     ''' <summary>A window on the network tab, whose view is the text box.</summary>

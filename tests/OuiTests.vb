@@ -1,4 +1,4 @@
-''' <summary>The worldwide OUI database: J8 to J12 of the job list.</summary>
+''' <summary>The worldwide OUI database: the full list, the searches and the update check.</summary>
 Public Class OuiTests
 
     Private Shared Function Column(f As inicio.Inicio, name As String) As List(Of String)
