@@ -45,10 +45,10 @@ Partial Public Class Inicio
             ' missing file skips the display entirely.
             prcRuta.WaitForExit(3000)
             TusMac.Text = ""
-            Dim rutaficheroborrar As String = System.Environment.GetEnvironmentVariable("TEMP") & "\" & "ficherorutas.txt"
-            If File.Exists(rutaficheroborrar) Then
+            Dim rutafichero As String = System.Environment.GetEnvironmentVariable("TEMP") & "\" & "ficherorutas.txt"
+            If File.Exists(rutafichero) Then
                 Dim objReader As StreamReader
-                objReader = New StreamReader(rutaficheroborrar)
+                objReader = New StreamReader(rutafichero)
                 Dim numerolinea As Integer
                 numerolinea = 1
                 Dim textoaremplazar As String = Nothing
@@ -203,10 +203,10 @@ Partial Public Class Inicio
             Application.DoEvents()
             ' net view is given at most 7 s before the file is read.
             prcEquiposred.WaitForExit(7000)
-            Dim rutaficheroborrar As String = System.Environment.GetEnvironmentVariable("TEMP") & "\" & "equiposred.txt"
-            If File.Exists(rutaficheroborrar) Then
+            Dim rutafichero As String = System.Environment.GetEnvironmentVariable("TEMP") & "\" & "equiposred.txt"
+            If File.Exists(rutafichero) Then
                 Dim objReader As StreamReader
-                objReader = New StreamReader(rutaficheroborrar)
+                objReader = New StreamReader(rutafichero)
                 Dim numerolinea As Integer
                 numerolinea = 1
                 Dim textoaremplazar As String = Nothing
